@@ -10,31 +10,26 @@ Partial Public Class Page
     '''<summary>
     '''LayoutRoot Control
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Friend WithEvents LayoutRoot As Global.System.Windows.Controls.Grid
     
     '''<summary>
     '''textBoxProductName Control
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Friend WithEvents textBoxProductName As Global.System.Windows.Controls.TextBox
     
     '''<summary>
     '''textBoxUnitPrice Control
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Friend WithEvents textBoxUnitPrice As Global.System.Windows.Controls.TextBox
     
     '''<summary>
     '''dataGrid1 Control
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Friend WithEvents dataGrid1 As Global.System.Windows.Controls.DataGrid
     
     '''<summary>
     '''textBlock Control
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Friend WithEvents textBlock As Global.System.Windows.Controls.TextBlock
     
     '''<summary>

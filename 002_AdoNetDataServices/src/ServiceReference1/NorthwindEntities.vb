@@ -367,6 +367,163 @@ Public Class CustomerDemographics
     End Sub
 End Class
 
+<Global.System.Data.Services.Common.DataServiceKeyAttribute("CustomerID")>  _
+Public Class Customers
+    
+    Private _Address As String
+    
+    Private _City As String
+    
+    Private _CompanyName As String
+    
+    Private _ContactName As String
+    
+    Private _ContactTitle As String
+    
+    Private _Country As String
+    
+    Private _CustomerID As String
+    
+    Private _Fax As String
+    
+    Private _Phone As String
+    
+    Private _PostalCode As String
+    
+    Private _Region As String
+    
+    Private _CustomerDemographics As Global.System.Collections.ObjectModel.Collection(Of CustomerDemographics)
+    
+    Private _Orders As Global.System.Collections.ObjectModel.Collection(Of Orders)
+    
+    Public Property Address() As String
+        Get
+            Return Me._Address
+        End Get
+        Set
+            Me._Address = value
+        End Set
+    End Property
+    
+    Public Property City() As String
+        Get
+            Return Me._City
+        End Get
+        Set
+            Me._City = value
+        End Set
+    End Property
+    
+    Public Property CompanyName() As String
+        Get
+            Return Me._CompanyName
+        End Get
+        Set
+            Me._CompanyName = value
+        End Set
+    End Property
+    
+    Public Property ContactName() As String
+        Get
+            Return Me._ContactName
+        End Get
+        Set
+            Me._ContactName = value
+        End Set
+    End Property
+    
+    Public Property ContactTitle() As String
+        Get
+            Return Me._ContactTitle
+        End Get
+        Set
+            Me._ContactTitle = value
+        End Set
+    End Property
+    
+    Public Property Country() As String
+        Get
+            Return Me._Country
+        End Get
+        Set
+            Me._Country = value
+        End Set
+    End Property
+    
+    Public Property CustomerID() As String
+        Get
+            Return Me._CustomerID
+        End Get
+        Set
+            Me._CustomerID = value
+        End Set
+    End Property
+    
+    Public Property Fax() As String
+        Get
+            Return Me._Fax
+        End Get
+        Set
+            Me._Fax = value
+        End Set
+    End Property
+    
+    Public Property Phone() As String
+        Get
+            Return Me._Phone
+        End Get
+        Set
+            Me._Phone = value
+        End Set
+    End Property
+    
+    Public Property PostalCode() As String
+        Get
+            Return Me._PostalCode
+        End Get
+        Set
+            Me._PostalCode = value
+        End Set
+    End Property
+    
+    Public Property Region() As String
+        Get
+            Return Me._Region
+        End Get
+        Set
+            Me._Region = value
+        End Set
+    End Property
+    
+    Public Property CustomerDemographics() As Global.System.Collections.ObjectModel.Collection(Of CustomerDemographics)
+        Get
+            Return Me._CustomerDemographics
+        End Get
+        Set
+            If (Not (value) Is Nothing) Then
+                Me._CustomerDemographics = value
+            End If
+        End Set
+    End Property
+    
+    Public Property Orders() As Global.System.Collections.ObjectModel.Collection(Of Orders)
+        Get
+            Return Me._Orders
+        End Get
+        Set
+            If (Not (value) Is Nothing) Then
+                Me._Orders = value
+            End If
+        End Set
+    End Property
+    
+    Public Sub New()
+        MyBase.New
+        Me._CustomerDemographics = New Global.System.Collections.ObjectModel.Collection(Of CustomerDemographics)()
+        Me._Orders = New Global.System.Collections.ObjectModel.Collection(Of Orders)()
+    End Sub
+End Class
+
 <Global.System.Data.Services.Common.DataServiceKeyAttribute("EmployeeID")>  _
 Public Class Employees
     
