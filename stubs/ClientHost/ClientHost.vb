@@ -77,8 +77,9 @@ Public Module ClientHost
             text.AppendLine(element.Name & ":")
             Dim rows = grid.Rows
             For i = 0 To rows.Count - 1
-                Dim cells = rows(i).GetType().GetProperties().Where(Function(p) p.PropertyType.IsValueType OrElse p.PropertyType Is GetType(String)).
-                    Select(Function(p) p.Name & "=" & Convert.ToString(p.GetValue(rows(i), Nothing), Globalization.CultureInfo.InvariantCulture))
+                Dim row = rows(i)
+                Dim cells = row.GetType().GetProperties().Where(Function(p) p.PropertyType.IsValueType OrElse p.PropertyType Is GetType(String)).
+                    Select(Function(p) p.Name & "=" & Convert.ToString(p.GetValue(row, Nothing), Globalization.CultureInfo.InvariantCulture))
                 text.AppendLine(If(i = grid.SelectedIndex, " *", "  ") & "[" & i & "] " & String.Join(" ", cells))
             Next
         Next
