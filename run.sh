@@ -17,6 +17,7 @@ install() {
   command -v mariadbd >/dev/null || missing+=(mariadb-server)
   command -v nginx >/dev/null || missing+=(nginx)
   command -v fastcgi-mono-server4 >/dev/null || missing+=(mono-fastcgi-server4)
+  command -v curl >/dev/null || missing+=(curl)
   if ((${#missing[@]})); then
     apt-get update -qq
     DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${missing[@]}" >/dev/null
