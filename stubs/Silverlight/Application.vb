@@ -68,11 +68,7 @@ Namespace System.Windows
             Using stream = assembly.GetManifestResourceStream(parts(1))
                 If stream Is Nothing Then Throw New ArgumentException("No resource " & resourceLocator.OriginalString)
                 Dim root = XDocument.Load(stream).Root
-                Dim scope = TryCast(component, FrameworkElement)
-                Apply(root, component, component, scope)
-                For Each child In root.Elements().Where(Function(e) Not e.Name.LocalName.Contains("."))
-                    AddChild(component, Build(child, component, scope))
-                Next
+                Fill(root, component, component, TryCast(component, FrameworkElement))
             End Using
         End Sub
 
@@ -80,12 +76,17 @@ Namespace System.Windows
             Dim type = GetType(UIElement).Assembly.GetTypes().FirstOrDefault(Function(t) t.Name = element.Name.LocalName AndAlso GetType(UIElement).IsAssignableFrom(t))
             If type Is Nothing Then Throw New NotSupportedException("The stand-in has no element " & element.Name.LocalName)
             Dim made = CType(Activator.CreateInstance(type), UIElement)
-            Apply(element, made, component, scope)
-            For Each child In element.Elements().Where(Function(e) Not e.Name.LocalName.Contains("."))
-                AddChild(made, Build(child, component, scope))
-            Next
+            Fill(element, made, component, scope)
             Return made
         End Function
+
+        ''' <summary>Applies an element's attributes to its target and adds the elements it holds; property elements are left out.</summary>
+        Private Shared Sub Fill(element As XElement, target As Object, component As Object, scope As FrameworkElement)
+            Apply(element, target, component, scope)
+            For Each child In element.Elements().Where(Function(e) Not e.Name.LocalName.Contains("."))
+                AddChild(target, Build(child, component, scope))
+            Next
+        End Sub
 
         Private Shared Sub AddChild(parent As Object, child As UIElement)
             If TypeOf parent Is Panel Then
