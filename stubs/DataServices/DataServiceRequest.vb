@@ -89,10 +89,10 @@ Namespace System.Data.Services
             Demand(entitySet, EntitySetRights.WriteMerge)
             Dim linkKey As String = Nothing
             Dim linkName = SplitKey(segments(2), linkKey)
+            If linkKey Is Nothing Then Throw New DataServiceException(400, "The segment '" & segments(2) & "' must name one entity.")
             Dim linkNavigation = FindNavigation(entitySet, linkName)
             Dim relatedEnd = LoadRelated(entity, linkNavigation)
             Dim linkSet = TargetSetOf(entitySet, linkNavigation)
-            If linkKey Is Nothing Then Throw New DataServiceException(400, "The segment '" & segments(2) & "' must name one entity.")
             Dim target = FindEntity(linkSet, linkKey, segments(2))
             If Not Enumerate(relatedEnd).Contains(target) Then
                 Throw New DataServiceException(404, "Resource not found for the segment '" & segments(2) & "'.")
