@@ -56,6 +56,7 @@ Public Class ServiceTests
         Assert.Contains("Nope", Body(unknown).Element(M + "message").Value)
 
         Assert.Equal(400, CInt(Send("GET", "Products('one')").StatusCode))
+        Assert.Equal(403, CInt(Send("MERGE", "Customers('ANATR')", "<d:Phone>0</d:Phone>").StatusCode))
 
         Dim unlinked = Send("DELETE", "Products(2)/$links/Order_Details(OrderID=10248,ProductID=2)")
         Assert.True(CInt(unlinked.StatusCode) >= 400)

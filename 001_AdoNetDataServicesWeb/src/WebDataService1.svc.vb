@@ -7,7 +7,10 @@ Public Class WebDataService1
 
     ' This method is called only once to initialize service-wide policies.
     Public Shared Sub InitializeService(ByVal config As IDataServiceConfiguration)
-        config.SetEntitySetAccessRule("*", EntitySetRights.All)
+        ' Every set may be read; only Products, which the client page inserts, edits and deletes,
+        ' may be written.
+        config.SetEntitySetAccessRule("*", EntitySetRights.AllRead)
+        config.SetEntitySetAccessRule("Products", EntitySetRights.All)
     End Sub
 
 End Class

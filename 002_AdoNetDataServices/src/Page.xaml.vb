@@ -26,8 +26,7 @@ Partial Public Class Page
         ' folder above it.
         proxy = New ServiceReference1.NorthwindEntities(New Uri(Application.Current.Host.Source, "../WebDataService1.svc"))
 
-        ' Created once per load. OnGetData only appends to it and never clears it, so each fetch
-        ' adds the rows again.
+        ' Created once per load. Each fetch clears it and then adds the rows it got.
         obsvCollCustomers = New ObservableCollection(Of ServiceReference1.Products)
 
     End Sub
@@ -53,14 +52,16 @@ Partial Public Class Page
             ' EndExecute rethrows any request or service error, and the Catch below shows it.
             Dim collection As IEnumerable(Of ServiceReference1.Products) = query.EndExecute(result)
 
+            ' The grid's collection and binding change only on the UI thread, so the clearing, each
+            ' row and the binding are queued on the Dispatcher, in this order.
+            Dispatcher.BeginInvoke(New Action(AddressOf obsvCollCustomers.Clear))
             For Each cust As ServiceReference1.Products In collection
-                obsvCollCustomers.Add(cust)
+                Dispatcher.BeginInvoke(New Action(Of ServiceReference1.Products)(AddressOf obsvCollCustomers.Add), cust)
 
             Next
-            ' The grid binding is queued on the Dispatcher so it runs on the UI thread.
             Dispatcher.BeginInvoke(New Action(AddressOf miniCall))
         Catch ex As Exception
-            textBlock.Text = "Error: " + ex.Message.ToString()
+            Dispatcher.BeginInvoke(New Action(Sub() textBlock.Text = "Error: " + ex.Message.ToString()))
         End Try
     End Sub
 
@@ -99,7 +100,7 @@ Partial Public Class Page
         Try
             proxy.EndSaveChanges(ar)
         Catch ex As Exception
-            MessageBox.Show(ex.ToString())
+            Dispatcher.BeginInvoke(New Action(Sub() MessageBox.Show(ex.ToString())))
         End Try
 
 
@@ -156,8 +157,14 @@ Partial Public Class Page
     Private Sub OnInsertData(ByVal sender As Object, ByVal e As RoutedEventArgs)
         Dim prod As New ServiceReference1.Products()
         prod.ProductName = textBoxProductName.Text
-        ' CDec throws for empty or non-numeric text, before anything is added to the context.
-        prod.UnitPrice = CDec(textBoxUnitPrice.Text)
+        ' CDec throws for empty or non-numeric text, before anything is added to the context. The
+        ' error is shown and nothing is inserted.
+        Try
+            prod.UnitPrice = CDec(textBoxUnitPrice.Text)
+        Catch ex As Exception
+            textBlock.Text = "OnInsert Error: " + ex.Message.ToString()
+            Return
+        End Try
 
         ' The new product is not added to the grid's collection, so it appears only after another
         ' fetch.
@@ -175,7 +182,7 @@ Partial Public Class Page
         Try
             proxy.EndSaveChanges(ar)
         Catch ex As Exception
-            MessageBox.Show(ex.ToString())
+            Dispatcher.BeginInvoke(New Action(Sub() MessageBox.Show(ex.ToString())))
         End Try
     End Sub
 
@@ -241,13 +248,12 @@ Partial Public Class Page
 
             proxy.DeleteObject(category)
 
-            proxy.BeginSaveChanges(AddressOf OnSaveChangesCompleted, Nothing)
-            ' The row leaves the grid as soon as the save starts. A failed save does not put it
-            ' back.
-            obsvCollCustomers.Remove(category)
+            ' The product travels as the state object. Its row leaves the grid only once the save
+            ' has succeeded.
+            proxy.BeginSaveChanges(AddressOf OnSaveChangesCompleted, category)
 
         Catch ex As Exception
-            textBlock.Text = "EndUnbindDelete Error: " + ex.Message.ToString()
+            Dispatcher.BeginInvoke(New Action(Sub() textBlock.Text = "EndUnbindDelete Error: " + ex.Message.ToString()))
         End Try
 
     End Sub
@@ -263,9 +269,11 @@ Partial Public Class Page
             ' on success.
             Dim response As DataServiceResponse = proxy.EndSaveChanges(result)
 
-            textBlock.Text = "Completed"
+            ' The grid and the text change on the UI thread, through the Dispatcher.
+            Dispatcher.BeginInvoke(New Action(Of ServiceReference1.Products)(AddressOf obsvCollCustomers.Remove), result.AsyncState)
+            Dispatcher.BeginInvoke(New Action(Sub() textBlock.Text = "Completed"))
         Catch ex As Exception
-            textBlock.Text = "OnSaveChangesCompleted Error: " + ex.Message.ToString()
+            Dispatcher.BeginInvoke(New Action(Sub() textBlock.Text = "OnSaveChangesCompleted Error: " + ex.Message.ToString()))
         End Try
     End Sub
 

@@ -166,6 +166,7 @@ Namespace System.Windows
                 Return dataContextValue
             End Get
             Set(value As Object)
+                Dispatcher.VerifyAccess()
                 dataContextValue = value
                 If boundProperty IsNot Nothing Then boundProperty.SetValue(Me, value, Nothing)
             End Set
@@ -184,6 +185,7 @@ Namespace System.Windows
 
     Public Class MessageBox
         Public Shared Sub Show(messageBoxText As String)
+            Dispatcher.Main.VerifyAccess()
             Console.WriteLine("MessageBox: " & messageBoxText)
         End Sub
     End Class
@@ -217,6 +219,11 @@ Namespace System.Windows.Threading
                 If TypeOf ex Is TargetInvocationException Then ex = ex.InnerException
                 Windows.Application.Current.RaiseUnhandledException(ex)
             End Try
+        End Sub
+
+        ''' <summary>As in the plug-in, elements may be changed only on the UI thread.</summary>
+        Friend Sub VerifyAccess()
+            If Global.System.Threading.Thread.CurrentThread IsNot thread Then Throw New UnauthorizedAccessException("Invalid cross-thread access.")
         End Sub
 
         Public Sub BeginInvoke(d As [Delegate], ParamArray args As Object())

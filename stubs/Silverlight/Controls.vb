@@ -31,7 +31,17 @@ Namespace System.Windows.Controls
     Public Class TextBlock
         Inherits FrameworkElement
 
-        Public Property Text As String = ""
+        Private textValue As String = ""
+
+        Public Property Text As String
+            Get
+                Return textValue
+            End Get
+            Set(value As String)
+                Dispatcher.VerifyAccess()
+                textValue = value
+            End Set
+        End Property
     End Class
 
     Public Class Button
@@ -64,7 +74,26 @@ Namespace System.Windows.Controls
 
         Public Event PreparingCellForEdit As EventHandler(Of DataGridPreparingCellForEditEventArgs)
 
+        Private itemsSourceValue As IEnumerable
+
+        ''' <summary>The grid follows the changes of a collection that tells of them, on the UI thread only.</summary>
         Public Property ItemsSource As IEnumerable
+            Get
+                Return itemsSourceValue
+            End Get
+            Set(value As IEnumerable)
+                Dispatcher.VerifyAccess()
+                Dim changing = TryCast(itemsSourceValue, INotifyCollectionChanged)
+                If changing IsNot Nothing Then RemoveHandler changing.CollectionChanged, AddressOf ItemsChanged
+                itemsSourceValue = value
+                changing = TryCast(value, INotifyCollectionChanged)
+                If changing IsNot Nothing Then AddHandler changing.CollectionChanged, AddressOf ItemsChanged
+            End Set
+        End Property
+
+        Private Sub ItemsChanged(sender As Object, e As NotifyCollectionChangedEventArgs)
+            Dispatcher.VerifyAccess()
+        End Sub
 
         Public ReadOnly Property Rows As IList(Of Object)
             Get
