@@ -11,7 +11,7 @@ Partial Public Class Page
 
     Public Delegate Sub NoArgsDelegate()
     Private proxy As ServiceReference1.NorthwindEntities
-    Private obsvCollCustomers As ObservableCollection(Of ServiceReference1.Products)
+    Private obsvCollProducts As ObservableCollection(Of ServiceReference1.Products)
     Private prod As ServiceReference1.Products
     Private prodObj As ServiceReference1.Products
 
@@ -27,7 +27,7 @@ Partial Public Class Page
         proxy = New ServiceReference1.NorthwindEntities(New Uri(Application.Current.Host.Source, "../WebDataService1.svc"))
 
         ' Created once per load. Each fetch clears it and then adds the rows it got.
-        obsvCollCustomers = New ObservableCollection(Of ServiceReference1.Products)
+        obsvCollProducts = New ObservableCollection(Of ServiceReference1.Products)
 
     End Sub
 
@@ -54,9 +54,9 @@ Partial Public Class Page
 
             ' The grid's collection and binding change only on the UI thread, so the clearing, each
             ' row and the binding are queued on the Dispatcher, in this order.
-            Dispatcher.BeginInvoke(New Action(AddressOf obsvCollCustomers.Clear))
-            For Each cust As ServiceReference1.Products In collection
-                Dispatcher.BeginInvoke(New Action(Of ServiceReference1.Products)(AddressOf obsvCollCustomers.Add), cust)
+            Dispatcher.BeginInvoke(New Action(AddressOf obsvCollProducts.Clear))
+            For Each product As ServiceReference1.Products In collection
+                Dispatcher.BeginInvoke(New Action(Of ServiceReference1.Products)(AddressOf obsvCollProducts.Add), product)
 
             Next
             Dispatcher.BeginInvoke(New Action(AddressOf miniCall))
@@ -68,11 +68,11 @@ Partial Public Class Page
     '----------------------------------------------------------------
     ' miniCall()
     ' 
-    'Sets the datacontext to the obsvCollCustomers.
+    'Sets the datacontext to the obsvCollProducts.
     '----------------------------------------------------------------
 
     Public Sub miniCall()
-        dataGrid1.DataContext = obsvCollCustomers
+        dataGrid1.DataContext = obsvCollProducts
 
     End Sub
 #End Region
@@ -270,7 +270,7 @@ Partial Public Class Page
             Dim response As DataServiceResponse = proxy.EndSaveChanges(result)
 
             ' The grid and the text change on the UI thread, through the Dispatcher.
-            Dispatcher.BeginInvoke(New Action(Of ServiceReference1.Products)(AddressOf obsvCollCustomers.Remove), result.AsyncState)
+            Dispatcher.BeginInvoke(New Action(Of ServiceReference1.Products)(AddressOf obsvCollProducts.Remove), result.AsyncState)
             Dispatcher.BeginInvoke(New Action(Sub() textBlock.Text = "Completed"))
         Catch ex As Exception
             Dispatcher.BeginInvoke(New Action(Sub() textBlock.Text = "OnSaveChangesCompleted Error: " + ex.Message.ToString()))
