@@ -59,19 +59,19 @@ Partial Public Class Page
                 Dispatcher.BeginInvoke(New Action(Of ServiceReference1.Products)(AddressOf obsvCollProducts.Add), product)
 
             Next
-            Dispatcher.BeginInvoke(New Action(AddressOf miniCall))
+            Dispatcher.BeginInvoke(New Action(AddressOf BindGrid))
         Catch ex As Exception
             Dispatcher.BeginInvoke(New Action(Sub() textBlock.Text = "Error: " + ex.Message.ToString()))
         End Try
     End Sub
 
     '----------------------------------------------------------------
-    ' miniCall()
+    ' BindGrid()
     ' 
     'Sets the datacontext to the obsvCollProducts.
     '----------------------------------------------------------------
 
-    Public Sub miniCall()
+    Public Sub BindGrid()
         dataGrid1.DataContext = obsvCollProducts
 
     End Sub
@@ -201,7 +201,7 @@ Partial Public Class Page
             Try
                 prodObj = CType(dataGrid1.SelectedItem, ServiceReference1.Products)
 
-                BeginUnBindDeleteCategory(prodObj)
+                BeginUnBindDeleteProduct(prodObj)
 
                 textBlock.Text = "Saving Changes..."
 
@@ -213,44 +213,43 @@ Partial Public Class Page
     End Sub
 
     '----------------------------------------------------------------
-    ' UnBindDeleteCategory(prodObj As ServiceReference1.Products)
+    ' BeginUnBindDeleteProduct(prodObj As ServiceReference1.Products)
     ' 
-    ' Runs the BeginLoadProperty with a call to EndUnBindDeleteCategory.
+    ' Runs the BeginLoadProperty with a call to EndUnBindDeleteProduct.
     '----------------------------------------------------------------
-    Private Sub BeginUnBindDeleteCategory(prodObj As ServiceReference1.Products)
+    Private Sub BeginUnBindDeleteProduct(prodObj As ServiceReference1.Products)
         Try
 
             ' The order lines are loaded first so that their links can be removed before the
             ' product is deleted. The product travels as the state object.
-            proxy.BeginLoadProperty(prodObj, "Order_Details", AddressOf EndUnBindDeleteCategory, prodObj)
+            proxy.BeginLoadProperty(prodObj, "Order_Details", AddressOf EndUnBindDeleteProduct, prodObj)
         Catch ex As Exception
             textBlock.Text = "BeginUnBindDeleteCategory Error: " + ex.Message.ToString()
         End Try
     End Sub
 
     '----------------------------------------------------------------
-    'EndUnBindDeleteCategory(asyncResult As IAsyncResult)
+    'EndUnBindDeleteProduct(asyncResult As IAsyncResult)
     '
-    'Deletes the Links associated with the Category and the category
+    'Deletes the Links associated with the Product and the product
     'if succesful it will call a save.
     '----------------------------------------------------------------
-    Private Sub EndUnBindDeleteCategory(asyncResult As IAsyncResult)
-        ' Despite its name, category holds the product passed as state.
-        Dim category As ServiceReference1.Products = CType(asyncResult.AsyncState, ServiceReference1.Products)
+    Private Sub EndUnBindDeleteProduct(asyncResult As IAsyncResult)
+        Dim product As ServiceReference1.Products = CType(asyncResult.AsyncState, ServiceReference1.Products)
         Try
             proxy.EndLoadProperty(asyncResult)
 
-            For Each product As ServiceReference1.Order_Details In category.Order_Details
+            For Each orderDetail As ServiceReference1.Order_Details In product.Order_Details
 
                 ' Each removed link, and then the product itself, goes out in the same save.
-                proxy.DeleteLink(category, "Order_Details", product)
+                proxy.DeleteLink(product, "Order_Details", orderDetail)
             Next
 
-            proxy.DeleteObject(category)
+            proxy.DeleteObject(product)
 
             ' The product travels as the state object. Its row leaves the grid only once the save
             ' has succeeded.
-            proxy.BeginSaveChanges(AddressOf OnSaveChangesCompleted, category)
+            proxy.BeginSaveChanges(AddressOf OnSaveChangesCompleted, product)
 
         Catch ex As Exception
             Dispatcher.BeginInvoke(New Action(Sub() textBlock.Text = "EndUnbindDelete Error: " + ex.Message.ToString()))
