@@ -61,7 +61,7 @@ Partial Public Class Page
             Next
             Dispatcher.BeginInvoke(New Action(AddressOf BindGrid))
         Catch ex As Exception
-            Dispatcher.BeginInvoke(New Action(Sub() textBlock.Text = "Error: " + ex.Message.ToString()))
+            Dispatcher.BeginInvoke(New Action(Sub() textBlock.Text = "Error: " + ex.Message))
         End Try
     End Sub
 
@@ -109,7 +109,7 @@ Partial Public Class Page
 
 #End Region
 
-#Region "Not used"
+#Region "EDIT"
 
     '----------------------------------------------------------------
     ' Products_PreparingCellForEdit
@@ -162,7 +162,7 @@ Partial Public Class Page
         Try
             prod.UnitPrice = CDec(textBoxUnitPrice.Text)
         Catch ex As Exception
-            textBlock.Text = "OnInsert Error: " + ex.Message.ToString()
+            textBlock.Text = "OnInsert Error: " + ex.Message
             Return
         End Try
 
@@ -207,7 +207,7 @@ Partial Public Class Page
 
 
             Catch ex As Exception
-                textBlock.Text = "OnDelete Error: " + ex.Message.ToString()
+                textBlock.Text = "OnDelete Error: " + ex.Message
             End Try
         End If
     End Sub
@@ -224,7 +224,7 @@ Partial Public Class Page
             ' product is deleted. The product travels as the state object.
             proxy.BeginLoadProperty(prodObj, "Order_Details", AddressOf EndUnBindDeleteProduct, prodObj)
         Catch ex As Exception
-            textBlock.Text = "BeginUnBindDeleteCategory Error: " + ex.Message.ToString()
+            textBlock.Text = "BeginUnBindDeleteCategory Error: " + ex.Message
         End Try
     End Sub
 
@@ -252,7 +252,7 @@ Partial Public Class Page
             proxy.BeginSaveChanges(AddressOf OnSaveChangesCompleted, product)
 
         Catch ex As Exception
-            Dispatcher.BeginInvoke(New Action(Sub() textBlock.Text = "EndUnbindDelete Error: " + ex.Message.ToString()))
+            Dispatcher.BeginInvoke(New Action(Sub() textBlock.Text = "EndUnbindDelete Error: " + ex.Message))
         End Try
 
     End Sub
@@ -266,13 +266,13 @@ Partial Public Class Page
         Try
             ' EndSaveChanges throws if any request in the save failed, so "Completed" appears only
             ' on success.
-            Dim response As DataServiceResponse = proxy.EndSaveChanges(result)
+            proxy.EndSaveChanges(result)
 
             ' The grid and the text change on the UI thread, through the Dispatcher.
             Dispatcher.BeginInvoke(New Action(Of ServiceReference1.Products)(AddressOf obsvCollProducts.Remove), result.AsyncState)
             Dispatcher.BeginInvoke(New Action(Sub() textBlock.Text = "Completed"))
         Catch ex As Exception
-            Dispatcher.BeginInvoke(New Action(Sub() textBlock.Text = "OnSaveChangesCompleted Error: " + ex.Message.ToString()))
+            Dispatcher.BeginInvoke(New Action(Sub() textBlock.Text = "OnSaveChangesCompleted Error: " + ex.Message))
         End Try
     End Sub
 
